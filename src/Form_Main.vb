@@ -22,7 +22,7 @@ Public Class Form_Main
         GetInfo()
         ' This is the second tab field of Info.Lst. When it is "1", no password is asked.
         Dim Array() As String = Split(Glb.Glb_PassIs, vbTab)
-        If Array(1) = "1" Then Grp_Password.Visible = False
+        If Array(1) = "1" Then Grp_Password.Visible = False : Enabling()
         If Glb.Glb_Developing_Flag = 1 Then Txt_InputPass.Text = "123456" : Call Button16_Click(sender, e)
 
         ' The path is relative, so it is resolved against the current directory.
@@ -123,6 +123,8 @@ Public Class Form_Main
                 ' with target "D:\" becomes "D:\Data\Docs".
                 NewPathIs = To_DriveToRestoreIs & Mid(To_FolderIs, 4, 99999)
             Else
+                ' The last line is the total size, not a file, so it is not counted.
+                If EOF(FreeFileIs) = True Then Continue Do
                 GoTo Nxt1 'Go For Next File Because Current Is For Not Restoring Drive
             End If
             'Make Anew Destination Folder
