@@ -63,7 +63,7 @@ Public Class Form_Main
         If Lst_RestoreToDrive.Items.Count > 0 Then
             DrivesFromBackupListIs = Lst_RestoreToDrive.Items(0)
             For i = 1 To Lst_RestoreToDrive.Items.Count - 1
-                DrivesFromBackupListIs += DrivesFromBackupListIs & ChrW(14) & Lst_RestoreToDrive.Items(i)
+                DrivesFromBackupListIs += ChrW(14) & Lst_RestoreToDrive.Items(i)
             Next
         End If
         'Prapare Progress Bar
@@ -80,9 +80,9 @@ Public Class Form_Main
         Dim TextLine As String
         FileOpen(FreeFileIs, Lst_BackupTrack.SelectedItem, OpenMode.Input)
         Do While Not EOF(FreeFileIs)
-            ' Pause is checked only between index lines, so a copy that is running finishes first.
-            ' Continue sets the flag to 0 and Stop sets it to 2.
-            If FrmV_PauseContinueStop_Flag = 1 Then
+            ' Pause and Stop are checked only between index lines, so a copy that is running finishes
+            ' first. Continue sets the flag to 0 and Stop sets it to 2.
+            If FrmV_PauseContinueStop_Flag > 0 Then
                 'Wait To Press Continue Or Press
                 Do While FrmV_PauseContinueStop_Flag = 1
                     ' DoEvents keeps the Continue and Stop buttons responsive while this loop
@@ -127,36 +127,50 @@ Public Class Form_Main
                 If EOF(FreeFileIs) = True Then Continue Do
                 GoTo Nxt1 'Go For Next File Because Current Is For Not Restoring Drive
             End If
-            'Make Anew Destination Folder
-            Directory.CreateDirectory(NewPathIs)
-            'If Path Is Not Specific, Then Skip Making Copy (Only Create The Destination Folder)
-            If EOF(FreeFileIs) = True Then Continue Do
-            'Continue For Specific Path: Make Another Path
-            Lbl_Copying.Text = From_Folder & "\" & From_FileName & vbNewLine & NewPathIs & "\" & To_FileName
-            Application.DoEvents() 'Update The Screen
-            'Just Check If Date And Size Is Not The Same Just Skip Copy
-            If File.Exists(NewPathIs & "\" & To_FileName) = True Then
-                BackedUpSizeIs = FileLen(From_Folder & "\" & From_FileName)
-                ExistingSizeIs = ExistingSizeIs + BackedUpSizeIs
-                'Convert DateTime To String (This Working OK To Smallest Slice Of Second)
-                FromTimeIs = FileDateTime(From_Folder & "\" & From_FileName).ToString("HHmmss")
-                ToTimeIs = FileDateTime(NewPathIs & "\" & To_FileName).ToString("HHmmss")
-                'Convert String To TimeSpan
-                TimeDifferenceIs = GetTimeDifference(FromTimeIs, ToTimeIs)
-                ' Only the time of day is compared, and the date is ignored. The copy is skipped
-                ' when both times are within 3 seconds and the sizes match. Example: 10:00:01
-                ' against 10:00:03 is 2 seconds apart.
-                If TimeDifferenceIs < 3 Then
-                    If BackedUpSizeIs = FileLen(NewPathIs & "\" & To_FileName) Then GoTo Next2 'Do Not Copy
+            Try
+                'Make Anew Destination Folder
+                Directory.CreateDirectory(NewPathIs)
+                'If Path Is Not Specific, Then Skip Making Copy (Only Create The Destination Folder)
+                If EOF(FreeFileIs) = True Then Continue Do
+                'Continue For Specific Path: Make Another Path
+                Lbl_Copying.Text = From_Folder & "\" & From_FileName & vbNewLine & NewPathIs & "\" & To_FileName
+                Application.DoEvents() 'Update The Screen
+                'Just Check If Date And Size Is Not The Same Just Skip Copy
+                If File.Exists(NewPathIs & "\" & To_FileName) = True Then
+                    BackedUpSizeIs = FileLen(From_Folder & "\" & From_FileName)
+                    ExistingSizeIs = ExistingSizeIs + BackedUpSizeIs
+                    'Convert DateTime To String (This Working OK To Smallest Slice Of Second)
+                    FromTimeIs = FileDateTime(From_Folder & "\" & From_FileName).ToString("HHmmss")
+                    ToTimeIs = FileDateTime(NewPathIs & "\" & To_FileName).ToString("HHmmss")
+                    'Convert String To TimeSpan
+                    TimeDifferenceIs = GetTimeDifference(FromTimeIs, ToTimeIs)
+                    ' Only the time of day is compared, and the date is ignored. The copy is skipped
+                    ' when both times are within 3 seconds and the sizes match. Example: 10:00:01
+                    ' against 10:00:03 is 2 seconds apart.
+                    If TimeDifferenceIs < 3 Then
+                        If BackedUpSizeIs = FileLen(NewPathIs & "\" & To_FileName) Then GoTo Next2 'Do Not Copy
+                    End If
                 End If
-            End If
+            Catch ex As Exception
+                ' A folder that cannot be made or a backed-up file that is missing is handled as a
+                ' copy that fails: Retry skips the file and Cancel stops the process.
+                ErrorMsg = MessageBox.Show($"Error copying file: {ex.Message}" & vbCrLf & "Click (Ok) to continue or (Cancel) to stop process:", "Error", MessageBoxButtons.RetryCancel, MessageBoxIcon.Error)
+                If ErrorMsg = MsgBoxResult.Cancel Then
+                    FileClose()
+                    Enabling()
+                    ResetControls()
+                    MessageBox.Show("Process aborted ok", "Aborted", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
+                End If
+                GoTo Next2
+            End Try
             'Copy File If Date Or Size Is Not The Same
             Do
                 Try
                     FileCopy(From_Folder & "\" & From_FileName, NewPathIs & "\" & To_FileName)
                     RestoredFilesIs += 1
                     Exit Do ' Exit the loop if the copy succeeds
-                Catch ex As IOException
+                Catch ex As Exception
                     ' Display a specific error message based on the exception
                     If InStr(LCase(ex.Message), "disk is full") > 0 OrElse InStr(LCase(ex.Message), "not enough space") > 0 Then
                         ErrorMsg = MessageBox.Show("Destination disk (" & Strings.Left(NewPathIs, 2) & ") is full. Clear space and continue?", "Disk Full", MessageBoxButtons.RetryCancel, MessageBoxIcon.Warning)
@@ -432,6 +446,11 @@ Nxt1:
     Private Sub Btn_Stop_Click(sender As Object, e As EventArgs) Handles Btn_Stop.Click
         Me.Timer1.Enabled = False
         Btn_Pause.Text = "Pause"
+        FrmV_PauseContinueStop_Flag = 2
+    End Sub
+
+    Private Sub Form_Main_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' Closing the window stops a restore, as Stop does, so a paused one does not wait for ever.
         FrmV_PauseContinueStop_Flag = 2
     End Sub
 

@@ -175,7 +175,12 @@ Public Class FormMainTests
         Choice = "Retry"
         Main.Btn_Restore.PerformClick()
         Assert.True(Restored("a.txt"))
-        Assert.Equal({"Success", "Error", "Aborted", "Error", "Success"}, Captions)
+        ' Its target is there now, so the missing file is found before the copy.
+        File.WriteAllText(Folder & "/out/lost.txt", "old")
+        Choice = "Cancel"
+        Main.Btn_Restore.PerformClick()
+        Assert.True(Main.Lst_BackupTrack.Enabled)
+        Assert.Equal({"Success", "Error", "Aborted", "Error", "Success", "Error", "Aborted"}, Captions)
     End Sub
 
     ' Pauses at the first file; once the Pause caption has blinked, presses Stop, or Continue.
@@ -196,6 +201,36 @@ Public Class FormMainTests
     <Fact>
     Public Sub PauseThenStop_AbortsTheRestore()
         RestorePausedThen(True)
+        Assert.False(Restored("b.txt"))
+        Assert.Equal({"Success", "Aborted"}, Captions)
+    End Sub
+
+    <Fact>
+    Public Sub StopWithoutPause_AbortsTheRestore()
+        StartMapped(Entry("C:", "a.txt"), "b.txt", "7")
+        AddHandler Main.Lbl_Copying.TextChanged, Sub() Main.Btn_Stop.PerformClick()
+        Main.Btn_Restore.PerformClick()
+        Assert.True(Restored("a.txt"))
+        Assert.False(Restored("b.txt"))
+        Assert.Equal({"Success", "Aborted"}, Captions)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheWindowWhilePaused_AbortsTheRestore()
+        StartMapped(Entry("C:", "a.txt"), "b.txt", "7")
+        Dim Paused As Boolean, Waits As Integer
+        AddHandler Main.Lbl_Copying.TextChanged, Sub()
+                                                     If Not Paused Then Paused = True : Main.Btn_Pause.PerformClick()
+                                                 End Sub
+        AddHandler Main.Btn_Pause.TextChanged, Sub()
+                                                   If Main.Btn_Pause.Text = "" Then Main.Close()
+                                               End Sub
+        ' A restore that still waits a second after the window has gone fails here, not hangs.
+        AddHandler Answerer.Tick, Sub()
+                                      If Main.IsDisposed Then Waits += 1
+                                      If Waits > 20 Then Throw New TimeoutException("The restore goes on after the window is closed")
+                                  End Sub
+        Main.Btn_Restore.PerformClick()
         Assert.False(Restored("b.txt"))
         Assert.Equal({"Success", "Aborted"}, Captions)
     End Sub
