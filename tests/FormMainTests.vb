@@ -183,24 +183,24 @@ Public Class FormMainTests
         Assert.Equal({"Success", "Error", "Aborted", "Error", "Success", "Error", "Aborted"}, Captions)
     End Sub
 
-    ' Pauses at the first file; once the Pause caption has blinked, presses Stop, or Continue.
-    Private Sub RestorePausedThen(PressStop As Boolean)
+    ' Pauses at the first file; once the Pause caption has blinked, runs Press.
+    Private Sub RestorePausedThen(Press As Action)
         StartMapped(Entry("C:", "a.txt"), "b.txt", "7")
         Dim Paused As Boolean
         AddHandler Main.Lbl_Copying.TextChanged, Sub()
                                                      If Not Paused Then Paused = True : Main.Btn_Pause.PerformClick()
                                                  End Sub
         AddHandler Main.Btn_Pause.TextChanged, Sub()
-                                                   If Main.Btn_Pause.Text = "" Then Call If(PressStop, Main.Btn_Stop, Main.Btn_Continue).PerformClick()
+                                                   If Main.Btn_Pause.Text = "" Then Press()
                                                End Sub
         Main.Btn_Restore.PerformClick()
         Assert.True(Restored("a.txt"))
-        Assert.Equal("Pause", Main.Btn_Pause.Text)
     End Sub
 
     <Fact>
     Public Sub PauseThenStop_AbortsTheRestore()
-        RestorePausedThen(True)
+        RestorePausedThen(Sub() Main.Btn_Stop.PerformClick())
+        Assert.Equal("Pause", Main.Btn_Pause.Text)
         Assert.False(Restored("b.txt"))
         Assert.Equal({"Success", "Aborted"}, Captions)
     End Sub
@@ -217,27 +217,21 @@ Public Class FormMainTests
 
     <Fact>
     Public Sub ClosingTheWindowWhilePaused_AbortsTheRestore()
-        StartMapped(Entry("C:", "a.txt"), "b.txt", "7")
-        Dim Paused As Boolean, Waits As Integer
-        AddHandler Main.Lbl_Copying.TextChanged, Sub()
-                                                     If Not Paused Then Paused = True : Main.Btn_Pause.PerformClick()
-                                                 End Sub
-        AddHandler Main.Btn_Pause.TextChanged, Sub()
-                                                   If Main.Btn_Pause.Text = "" Then Main.Close()
-                                               End Sub
+        Dim Waits As Integer
         ' A restore that still waits a second after the window has gone fails here, not hangs.
         AddHandler Answerer.Tick, Sub()
                                       If Main.IsDisposed Then Waits += 1
                                       If Waits > 20 Then Throw New TimeoutException("The restore goes on after the window is closed")
                                   End Sub
-        Main.Btn_Restore.PerformClick()
+        RestorePausedThen(Sub() Main.Close())
         Assert.False(Restored("b.txt"))
         Assert.Equal({"Success", "Aborted"}, Captions)
     End Sub
 
     <Fact>
     Public Sub PauseThenContinue_FinishesTheRestore()
-        RestorePausedThen(False)
+        RestorePausedThen(Sub() Main.Btn_Continue.PerformClick())
+        Assert.Equal("Pause", Main.Btn_Pause.Text)
         Assert.True(Restored("b.txt"))
         Assert.Equal({"Success", "Success"}, Captions)
     End Sub
