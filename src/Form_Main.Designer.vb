@@ -43,8 +43,8 @@ Partial Class Form_Main
         Me.Btn_AddMap = New System.Windows.Forms.Button()
         Me.Btn_RemoveMap = New System.Windows.Forms.Button()
         Me.Grp_Password = New System.Windows.Forms.GroupBox()
-        Me.Button16 = New System.Windows.Forms.Button()
-        Me.Button12 = New System.Windows.Forms.Button()
+        Me.Btn_Ok = New System.Windows.Forms.Button()
+        Me.Btn_Exit = New System.Windows.Forms.Button()
         Me.Label39 = New System.Windows.Forms.Label()
         Me.Txt_InputPass = New System.Windows.Forms.TextBox()
         Me.PictureBox8 = New System.Windows.Forms.PictureBox()
@@ -255,8 +255,8 @@ Partial Class Form_Main
         '
         'Grp_Password
         '
-        Me.Grp_Password.Controls.Add(Me.Button16)
-        Me.Grp_Password.Controls.Add(Me.Button12)
+        Me.Grp_Password.Controls.Add(Me.Btn_Ok)
+        Me.Grp_Password.Controls.Add(Me.Btn_Exit)
         Me.Grp_Password.Controls.Add(Me.Label39)
         Me.Grp_Password.Controls.Add(Me.Txt_InputPass)
         Me.Grp_Password.Location = New System.Drawing.Point(169, 178)
@@ -267,26 +267,26 @@ Partial Class Form_Main
         Me.Grp_Password.TabIndex = 163
         Me.Grp_Password.TabStop = False
         '
-        'Button16
+        'Btn_Ok
         '
-        Me.Button16.Font = New System.Drawing.Font("Tahoma", 12.0!)
-        Me.Button16.Location = New System.Drawing.Point(194, 165)
-        Me.Button16.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
-        Me.Button16.Name = "Button16"
-        Me.Button16.Size = New System.Drawing.Size(134, 38)
-        Me.Button16.TabIndex = 1
-        Me.Button16.Text = "Ok"
-        Me.Button16.UseVisualStyleBackColor = True
+        Me.Btn_Ok.Font = New System.Drawing.Font("Tahoma", 12.0!)
+        Me.Btn_Ok.Location = New System.Drawing.Point(194, 165)
+        Me.Btn_Ok.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
+        Me.Btn_Ok.Name = "Btn_Ok"
+        Me.Btn_Ok.Size = New System.Drawing.Size(134, 38)
+        Me.Btn_Ok.TabIndex = 1
+        Me.Btn_Ok.Text = "Ok"
+        Me.Btn_Ok.UseVisualStyleBackColor = True
         '
-        'Button12
+        'Btn_Exit
         '
-        Me.Button12.Image = CType(resources.GetObject("Button12.Image"), System.Drawing.Image)
-        Me.Button12.Location = New System.Drawing.Point(260, 29)
-        Me.Button12.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
-        Me.Button12.Name = "Button12"
-        Me.Button12.Size = New System.Drawing.Size(68, 62)
-        Me.Button12.TabIndex = 161
-        Me.Button12.UseVisualStyleBackColor = True
+        Me.Btn_Exit.Image = CType(resources.GetObject("Btn_Exit.Image"), System.Drawing.Image)
+        Me.Btn_Exit.Location = New System.Drawing.Point(260, 29)
+        Me.Btn_Exit.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
+        Me.Btn_Exit.Name = "Btn_Exit"
+        Me.Btn_Exit.Size = New System.Drawing.Size(68, 62)
+        Me.Btn_Exit.TabIndex = 161
+        Me.Btn_Exit.UseVisualStyleBackColor = True
         '
         'Label39
         '
@@ -587,8 +587,8 @@ Partial Class Form_Main
     Friend WithEvents Btn_AddMap As Button
     Friend WithEvents Btn_RemoveMap As Button
     Friend WithEvents Grp_Password As GroupBox
-    Friend WithEvents Button16 As Button
-    Friend WithEvents Button12 As Button
+    Friend WithEvents Btn_Ok As Button
+    Friend WithEvents Btn_Exit As Button
     Friend WithEvents Label39 As Label
     Friend WithEvents Txt_InputPass As TextBox
     Friend WithEvents PictureBox8 As PictureBox

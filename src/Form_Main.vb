@@ -23,7 +23,7 @@ Public Class Form_Main
         ' This is the second tab field of Info.Lst. When it is "1", no password is asked.
         Dim Array() As String = Split(Glb.Glb_PassIs, vbTab)
         If Array(1) = "1" Then Grp_Password.Visible = False : Enabling()
-        If Glb.Glb_Developing_Flag = 1 Then Txt_InputPass.Text = "123456" : Call Button16_Click(sender, e)
+        If Glb.Glb_Developing_Flag = 1 Then Txt_InputPass.Text = "123456" : Call Btn_Ok_Click(sender, e)
 
         ' The path is relative, so it is resolved against the current directory.
         Me.Text = "EasyBackup Produced On " & File.GetLastWriteTime("EasyRestore.exe")
@@ -348,7 +348,7 @@ Nxt1:
         End Try
     End Function
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Btn_AddMap.Click
+    Private Sub Btn_AddMap_Click(sender As Object, e As EventArgs) Handles Btn_AddMap.Click
         If Lst_DrivesInBackup.SelectedIndex < 0 Then Exit Sub
         If Drive1.SelectedIndex < 0 Then Exit Sub
         ' Restore depends on this exact text: a three-character source drive, then " To ", then
@@ -356,12 +356,12 @@ Nxt1:
         Lst_RestoreToDrive.Items.Add(Lst_DrivesInBackup.SelectedItem & " To " & Drive1.SelectedItem)
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Btn_RemoveMap.Click
+    Private Sub Btn_RemoveMap_Click(sender As Object, e As EventArgs) Handles Btn_RemoveMap.Click
         If Lst_RestoreToDrive.SelectedIndex < 0 Then Exit Sub
         Lst_RestoreToDrive.Items.RemoveAt(Lst_RestoreToDrive.SelectedIndex)
     End Sub
 
-    Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
+    Private Sub Btn_Ok_Click(sender As Object, e As EventArgs) Handles Btn_Ok.Click
         Dim Array() As String = Split(Glb.Glb_PassIs, vbTab)
         ' When no password is needed, the Ok button does nothing.
         If Array(1) = "1" Then Exit Sub
@@ -422,7 +422,7 @@ Nxt1:
     ''' <summary>
     ''' End stops the application at once without running the form's closing events.
     ''' </summary>
-    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
+    Private Sub Btn_Exit_Click(sender As Object, e As EventArgs) Handles Btn_Exit.Click
         End
     End Sub
 

@@ -81,11 +81,11 @@ Public Class FormMainTests
         File.WriteAllLines("Backup.Ebt", {Entry("C:", "a.txt"), "3"})
         Start("0")
         Main.Txt_InputPass.Text = "wrong"
-        Main.Button16.PerformClick()
+        Main.Btn_Ok.PerformClick()
         Assert.Equal({"Error"}, Captions)
         Assert.True(Main.Grp_Password.Visible)
         Main.Txt_InputPass.Text = "secret"
-        Main.Button16.PerformClick()
+        Main.Btn_Ok.PerformClick()
         Assert.False(Main.Grp_Password.Visible)
         Assert.True(Main.Lst_BackupTrack.Enabled)
     End Sub
