@@ -59,28 +59,27 @@ Module Glb
         Return String.Format("{0:0.0} {1}", size, sizes(order))
     End Function
     Public Function DecryptText(encryptedText As String, password As String) As String
-        Dim fullData As Byte(), iv As Byte(), encryptedArray As Byte(), key As Byte(), ciphertext As Byte()
+        Dim fullData As Byte(), salt As Byte(), iv As Byte(), key As Byte(), ciphertext As Byte()
         encryptedText = encryptedText.Replace(" ", "+").Replace("-", "+").Replace("_", "/")
         Dim mod4 As Integer = encryptedText.Length Mod 4
         If mod4 > 0 Then encryptedText &= New String("="c, 4 - mod4)
         fullData = Convert.FromBase64String(encryptedText)
         ' Extract salt, IV, and ciphertext:
+        salt = New Byte(15) {}
+        BlockCopy(fullData, 0, salt, 0, 16)
         iv = New Byte(15) {}
-        BlockCopy(fullData, 0, iv, 0, 16)
-        encryptedArray = New Byte(15) {}
-        BlockCopy(fullData, 16, encryptedArray, 0, 16)
+        BlockCopy(fullData, 16, iv, 0, 16)
         Dim ciphertextLength As Integer = fullData.Length - 32
         ciphertext = New Byte(ciphertextLength - 1) {}
         BlockCopy(fullData, 32, ciphertext, 0, ciphertextLength)
         ' Derive key from the provided key + fixed salt using PBKDF2 (50,000 iterations, 256-bit key):
-        key = New Byte(31) {}
         Using pbkdf2 As New Rfc2898DeriveBytes(password, Glb_FixedSalt, 50000, HashAlgorithmName.SHA256)
             key = pbkdf2.GetBytes(32)
         End Using
         ' Decrypt using AES with the derived key:
         Using aesAlg As Aes = Aes.Create
             aesAlg.Key = key
-            aesAlg.IV = encryptedArray
+            aesAlg.IV = iv
             Using decryptor As ICryptoTransform = aesAlg.CreateDecryptor()
                 Dim plaintextBytes() As Byte = decryptor.TransformFinalBlock(ciphertext, 0, ciphertext.Length)
                 Return Text.Encoding.UTF8.GetString(plaintextBytes)
