@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Runtime.InteropServices
 Public Class Form_Main
     Dim FrmV_NoOfFilesIs As Long
     Dim FrmV_PauseContinueStop_Flag As Long
@@ -54,11 +53,8 @@ Public Class Form_Main
         Lbl_TimePassed.Text = "Idle"
         FrmV_PauseContinueStop_Flag = 0
         'Make A Date At Start
-        Dim d = DateTime.Now
-        Dim p1 As String
-        p1 = DateTime.Now.ToString("HH:mm:ss")
-        Dim p2 As String
-        p2 = p1
+        Dim StartDateIs = DateTime.Now
+        Dim StartTimeIs As String = DateTime.Now.ToString("HH:mm:ss")
         'Make The DrivesFromBackupListIs
         If Lst_RestoreToDrive.Items.Count > 0 Then
             DrivesFromBackupListIs = Lst_RestoreToDrive.Items(0)
@@ -125,7 +121,7 @@ Public Class Form_Main
             Else
                 ' The last line is the total size, not a file, so it is not counted.
                 If EOF(FreeFileIs) = True Then Continue Do
-                GoTo Nxt1 'Go For Next File Because Current Is For Not Restoring Drive
+                GoTo NextLine 'Go For Next File Because Current Is For Not Restoring Drive
             End If
             Try
                 'Make Anew Destination Folder
@@ -148,7 +144,7 @@ Public Class Form_Main
                     ' when both times are within 3 seconds and the sizes match. Example: 10:00:01
                     ' against 10:00:03 is 2 seconds apart.
                     If TimeDifferenceIs < 3 Then
-                        If BackedUpSizeIs = FileLen(NewPathIs & "\" & To_FileName) Then GoTo Next2 'Do Not Copy
+                        If BackedUpSizeIs = FileLen(NewPathIs & "\" & To_FileName) Then GoTo NextLine 'Do Not Copy
                     End If
                 End If
             Catch ex As Exception
@@ -162,7 +158,7 @@ Public Class Form_Main
                     MessageBox.Show("Process aborted ok", "Aborted", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
-                GoTo Next2
+                GoTo NextLine
             End Try
             'Copy File If Date Or Size Is Not The Same
             Do
@@ -202,19 +198,17 @@ Public Class Form_Main
             Loop
             'Sum Up
             CopiedSizeIs = CopiedSizeIs + BackedUpSizeIs
-Next2:
-Nxt1:
+NextLine:
             FileNumberFromIndexIs += 1
             ' This is true only when the counter is an exact multiple of the interval. Example:
             ' 300 / 100 = 3 = Fix(3).
             If FileNumberFromIndexIs / ShowProcessStateAt_Is = Fix(FileNumberFromIndexIs / ShowProcessStateAt_Is) Then 'Every ? step refresh time have passed and estimated time
                 'Calculate Time Difference
-                Dim timeSpan As TimeSpan = DateTime.Now - d
+                Dim timeSpan As TimeSpan = DateTime.Now - StartDateIs
                 Lbl_TimePassed.Text = String.Format("{0}d {1:D2}:{2:D2}:{3:D2}", timeSpan.Days, timeSpan.Hours, timeSpan.Minutes, timeSpan.Seconds)
                 ' The bytes done are estimated as files processed times the average file size.
                 ' Example: 10 GB in 1000 files with 250 processed counts as 2.5 GB.
-                Lbl_TimeLeftAverage.Text = GetTimeLeft(p1, FileNumberFromIndexIs * (Glb.Glb_BackupSizeIs / FrmV_NoOfFilesIs))
-                p2 = DateTime.Now.ToString("HH:mm:ss") 'Last remaining time
+                Lbl_TimeLeftAverage.Text = GetTimeLeft(StartTimeIs, FileNumberFromIndexIs * (Glb.Glb_BackupSizeIs / FrmV_NoOfFilesIs))
                 CopiedSizeIs = 0
                 ProgressBar1.Value = FileNumberFromIndexIs
                 Lbl_ProcessesFiles.Text = FileNumberFromIndexIs.ToString("N0")
@@ -243,8 +237,7 @@ Nxt1:
         Dim TimeSpan2 As TimeSpan = TimeSpan.ParseExact(Time2, "hhmmss", Nothing)
         ' Duration makes the result independent of which file is newer.
         Dim TimeSpanDifference = (TimeSpan2 - TimeSpan1).Duration()
-        Dim TotalSecondsIs As Double = TimeSpanDifference.TotalSeconds
-        Return TotalSecondsIs
+        Return TimeSpanDifference.TotalSeconds
     End Function
     Function GetTimeLeft(CalculateStartFromIs, CopiedSizeIs)
         Dim FromTime As TimeSpan = TimeSpan.Parse(CalculateStartFromIs)
@@ -257,9 +250,9 @@ Nxt1:
         If secondsDifference > 0 AndAlso CopiedSizeIs > 0 Then
             ' This is a rate in bytes per second measured from the restore start. Remaining time
             ' is the remaining bytes divided by this rate.
-            Dim SecondsPerMegaBytes As Double = CopiedSizeIs / secondsDifference
+            Dim BytesPerSecond As Double = CopiedSizeIs / secondsDifference
             Dim LeftByteIs As Double = Glb.Glb_BackupSizeIs - CopiedSizeIs
-            Dim RemainSeconds As Double = LeftByteIs / SecondsPerMegaBytes
+            Dim RemainSeconds As Double = LeftByteIs / BytesPerSecond
             Dim EstimatedTime As TimeSpan = TimeSpan.FromSeconds(RemainSeconds)
             Return $" {EstimatedTime.Days}d {EstimatedTime.Hours}h {EstimatedTime.Minutes}m {EstimatedTime.Seconds}s"
         Else
@@ -390,13 +383,13 @@ Nxt1:
         ' The decrypted line needs at least four tab-separated fields, or the index reads below
         ' fail.
         Dim Array As Object = Split(TextLine, vbTab)
-        Dim Glb_MaxSizePerFileByte As String = Array(0)
+        Dim MaxSizePerFileByte As String = Array(0)
         Glb.Glb_FastLogIs = Array(1)
         Dim TargetDrive As String = Array(2)
         Dim Folder As String = Array(3)
         ''Array(1) Was PassNeed, I Deactivate It
         'Array(1) Was Maximum Log Count
-        Glb.Glb_PassIs = Glb_MaxSizePerFileByte & vbTab & Glb.Glb_FastLogIs & vbTab & TargetDrive & vbTab & Folder
+        Glb.Glb_PassIs = MaxSizePerFileByte & vbTab & Glb.Glb_FastLogIs & vbTab & TargetDrive & vbTab & Folder
         FileClose()
     End Sub
     Sub Enabling()
