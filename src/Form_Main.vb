@@ -312,7 +312,6 @@ NextLine:
             MessageBox.Show("Restore index file is NOT accepted.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Btn_Restore.Enabled = False
         End Try
-        Exit Sub
     End Sub
     Function GetFolderSize(FolderIs)
         Try
@@ -400,8 +399,6 @@ NextLine:
         Btn_RemoveMap.Enabled = True
         Btn_Refresh.Enabled = True
         Btn_Restore.Enabled = True
-        Btn_AddMap.Enabled = True
-        Btn_RemoveMap.Enabled = True
         Lst_BackupTrack.Enabled = True
     End Sub
     Sub Disabling()
